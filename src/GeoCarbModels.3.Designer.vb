@@ -1,0 +1,4 @@
+Partial Class GeoCarbModels
+    Inherits System.Windows.Forms.Form
+
+End Class
