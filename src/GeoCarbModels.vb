@@ -584,6 +584,22 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
+    ''' <summary>
+    ''' Sets copyopne to "open" when a working file is held open by another program, so the run stops.
+    ''' </summary>
+    Private Sub CheckOpenFile(ByRef copyopne As String)
+        For Each WorkFile As String In {"\GEOCARB_input_arrays.csv", "\GEOCARB_input_summaries.csv", "\GEOCARB_output.csv"}
+            If File.Exists(gm_pat & WorkFile) Then
+                Try
+                    File.Open(gm_pat & WorkFile, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+                Catch ex As IOException
+                    copyopne = "open"
+                    TextBox1.Text = "ERROR OPENING: " & gm_pat & WorkFile & "  (Open in Excel?)"
+                End Try
+            End If
+        Next
+    End Sub
+
     Private Sub Copy_File(ByVal FCopy, ByVal FNew, ByVal FDelete)
 
         ' The target is deleted first because File.Copy without overwrite throws if the target

@@ -52,6 +52,7 @@ Module OPENSAVE
     Public LENTON_COPSE As Boolean
     Public LENTON_HYBRID As Boolean
     Public SCION As Boolean
+    Public Calvelia As Boolean
     Public Threshold As Boolean
    
     Public ProxyCO2 As Boolean

@@ -1,0 +1,91 @@
+Imports System.IO
+Imports System.Threading
+
+''' <summary>
+''' Runs test steps on one long-lived UI thread with a message loop, as the program runs its forms,
+''' and answers the dialogs a step opens.
+''' </summary>
+Module UI
+    Private Host As Control
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Host = New Control()
+                                Host.CreateControl()
+                                Dim h = Host.Handle
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>Runs the step on the UI thread; its exception fails the test.</summary>
+    Sub Run(ByVal stepToRun As Action)
+        SyncLock GetType(UI)
+            If Host Is Nothing Then Start()
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Host.Invoke(New MethodInvoker(Sub()
+                                          Try
+                                              stepToRun()
+                                          Catch ex As Exception
+                                              failure = ex
+                                          End Try
+                                      End Sub))
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>The program's folder, as the program reads it, with fresh working inputs.</summary>
+    Function DataFolder() As String
+        Dim folder As String = My.Application.Info.DirectoryPath
+        For Each name In {"GEOCARB_input_arrays.csv", "GEOCARB_input_summaries.csv"}
+            File.Copy(Path.Combine(folder, "Library", "M12", name), Path.Combine(folder, name), True)
+        Next
+        Return folder
+    End Function
+
+    ''' <summary>Opens the main window as the program does (its default instance) and loads it.</summary>
+    Function MainWindow() As GeoCarbModels
+        DataFolder()
+        Dim form As GeoCarbModels = GEOCARB_NET2023.My.MyProject.Forms.GeoCarbModels
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Answers each modal dialog that opens while the step runs: a message box with the given
+    ''' button, a file dialog with the given path.
+    ''' </summary>
+    Sub Answer(ByVal answers As List(Of Object), ByVal stepToRun As Action)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Modal AndAlso answers.Count > 0 Then
+                                           Dim reply As Object = answers(0)
+                                           answers.RemoveAt(0)
+                                           AnswerDialog(f, reply)
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            stepToRun()
+        Finally
+            timer.Stop()
+        End Try
+    End Sub
+
+    Private Sub AnswerDialog(ByVal dialog As Form, ByVal reply As Object)
+        If TypeOf reply Is DialogResult Then
+            dialog.DialogResult = CType(reply, DialogResult)
+        Else
+            dialog.DialogResult = DialogResult.Cancel
+        End If
+    End Sub
+End Module
