@@ -282,9 +282,13 @@ Partial Public Class GeoCarbModels
         DoModelLibrary(10)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InoutArraysToolStripMenuItem.Click
         Dim newFrm As GeoCarbIn = New GeoCarbIn()
         newFrm.ShowDialog()
+    End Sub
+
+    Private Sub BernerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BernerToolStripMenuItem.Click
+        DoModelLibrary(3)
     End Sub
 
     Private Sub DrawToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -558,6 +562,16 @@ Partial Public Class GeoCarbModels
 
     Private Sub ConfigureToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigureToolStripMenuItem.Click
         Dim newFrm As Configure = New Configure()
+        newFrm.ShowDialog()
+    End Sub
+
+    Private Sub UboutConstantsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UboutConstantsToolStripMenuItem.Click
+        Dim newFrm As GeoCarb_Constants = New GeoCarb_Constants()
+        newFrm.ShowDialog()
+    End Sub
+
+    Private Sub ErrorSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ErrorSettingToolStripMenuItem.Click
+        Dim newFrm As SimpleErrors = New SimpleErrors()
         newFrm.ShowDialog()
     End Sub
 

@@ -493,6 +493,75 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
+    Private Sub AsJPEGFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsJPEGFileToolStripMenuItem.Click
+        SaveGraph(ImageFormat.Jpg, "JPEG files (*.jpg)|*.jpg")
+    End Sub
+
+    Private Sub AsPDFFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsPDFFileToolStripMenuItem.Click
+        SaveGraph(ImageFormat.Pdf, "PDF files (*.pdf)|*.pdf")
+    End Sub
+
+    Private Sub AsWmFFilevectorToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AsWmFFilevectorToolStripMenuItem.Click
+        SaveGraph(ImageFormat.Wmf, "Windows metafiles (*.wmf)|*.wmf")
+    End Sub
+
+    ''' <summary>
+    ''' Writes the chart area, Chart2 above Chart1, to a file of the given format.
+    ''' </summary>
+    Private Sub SaveGraph(ByVal Format As ImageFormat, ByVal Filter As String)
+        Dim saveFile1 As New SaveFileDialog()
+        saveFile1.Title = "Save graph"
+        saveFile1.Filter = Filter
+        saveFile1.FileName = "Graph"
+        If saveFile1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim GraphImage As New Bitmap(Chart1.Width, Chart2.Height + Chart1.Height)
+            Using G As Graphics = Graphics.FromImage(GraphImage)
+                G.DrawImage(Chart2.GetChartBitmap(), 0, 0)
+                G.DrawImage(Chart1.GetChartBitmap(), 0, Chart2.Height)
+            End Using
+            Chart1.ImageFormat = Format
+            Chart1.SaveImage(saveFile1.FileName, GraphImage)
+            GraphImage.Dispose()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes every plotted point of both charts to a CSV file: chart, series, age, value and the
+    ''' error offsets of its bars.
+    ''' </summary>
+    Private Sub SaveAllPlottedDataToExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveAllPlottedDataToExcelToolStripMenuItem.Click
+        Dim saveFile1 As New SaveFileDialog()
+        saveFile1.Title = "Save all plotted data"
+        saveFile1.Filter = "CSV files (*.csv)|*.csv"
+        saveFile1.FileName = "Plotted_Data"
+        If saveFile1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim FileN As Integer = FreeFile()
+            FileOpen(FileN, saveFile1.FileName, OpenMode.Output)
+            PrintLine(FileN, "Chart,Series,Age (Ma),Value,Error plus,Error minus")
+            For Each Plotted As Chart In {Chart1, Chart2}
+                For S = 0 To Plotted.SeriesCollection.Count - 1
+                    For Each Point As Element In Plotted.SeriesCollection(S).Elements
+                        Dim LineOut As String = Plotted.Name & "," & (S + 1).ToString & "," & (Point.XValue * -1.0).ToString & "," & Point.YValue.ToString
+                        For Each Bar As SubValue In Point.SubValues
+                            LineOut = LineOut & "," & Bar.Offset.ToString
+                        Next
+                        PrintLine(FileN, LineOut)
+                    Next
+                Next
+            Next
+            FileClose(FileN)
+        End If
+    End Sub
+
+    Private Sub OpenModelOutputInEXCELToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenModelOutputInEXCELToolStripMenuItem.Click
+        System.Diagnostics.Process.Start(gm_pat & "\GEOCARB_output.csv")
+    End Sub
+
+    Private Sub MapsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MapsToolStripMenuItem.Click
+        MapToShow = gm_pat & "\Maps\Map.pdf"
+        System.Diagnostics.Process.Start(MapToShow)
+    End Sub
+
     Private Sub RestoreSystemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RestoreSystemToolStripMenuItem.Click
     End Sub
 
@@ -590,6 +659,31 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
+    Private Sub MyOwnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyOwnToolStripMenuItem.Click
+        Errors.Checked = False
+        CheckBox6.Checked = False
+        Delete_Copy(gm_pat & "\Library\MyOwn\", "MyOwn model saved as ")
+        Run_model()
+        OPENSAVE.check_climate_sensitivity()
+    End Sub
+
+    Private Sub LatestModelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LatestModelToolStripMenuItem.Click
+        Errors.Checked = False
+        CheckBox6.Checked = False
+        Delete_Copy(gm_pat & "\Library\Latest\", "Latest model saved as ")
+        Run_model()
+        OPENSAVE.check_climate_sensitivity()
+    End Sub
+
+    ''' <summary>
+    ''' Button1 runs one mode, the ± error run before Monte Carlo, so ticking one unticks the other;
+    ''' unticking the ± error run leaves the plain run.
+    ''' </summary>
+    Private Sub MonteCarlo_RadioButton_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MonteCarlo_RadioButton.CheckedChanged, Errors.CheckedChanged
+        If sender Is MonteCarlo_RadioButton AndAlso MonteCarlo_RadioButton.Checked Then Errors.Checked = False
+        If sender Is Errors AndAlso Errors.Checked Then MonteCarlo_RadioButton.Checked = False
+    End Sub
+
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
@@ -669,7 +763,7 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
-    Private Sub GroupBox7_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox7_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox4.Enter, GroupBox6.Enter
 
     End Sub
 

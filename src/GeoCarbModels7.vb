@@ -8,7 +8,7 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
-    Private Sub BinError_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BinError.CheckedChanged
+    Private Sub BinError_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BinError.CheckedChanged, CheckCOPSE.CheckedChanged, CheckCOPSEH.CheckedChanged, CheckGEOCLIM.CheckedChanged, CheckSION.CheckedChanged, CheckM21.CheckedChanged, CheckRoyer.CheckedChanged, CheckLOESS.CheckedChanged, CheckRunningMean.CheckedChanged, CheckPaleosols.CheckedChanged, CheckStomata.CheckedChanged, CheckLiverworts.CheckedChanged, CheckAlkenones.CheckedChanged, CheckBoron.CheckedChanged, CheckPlankton.CheckedChanged, CheckMODEL.CheckedChanged, CheckBox3.CheckedChanged, NumericUpDown1.ValueChanged, RadioOxygen.CheckedChanged, RadioTemp.CheckedChanged
         ' Redraws on both check and uncheck.
         Refresh_chart()
     End Sub

@@ -15,6 +15,9 @@ End Enum
 
 Public Enum ImageFormat
     Png
+    Jpg
+    Pdf
+    Wmf
 End Enum
 
 Public Enum ElementMarkerType
@@ -311,7 +314,99 @@ Public Class Chart
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        Dim g As Graphics = e.Graphics
+        Draw(e.Graphics)
+    End Sub
+
+    Public Function GetChartBitmap() As Bitmap
+        Dim picture As New Bitmap(Width, Height)
+        Using g As Graphics = Graphics.FromImage(picture)
+            Draw(g)
+        End Using
+        Return picture
+    End Function
+
+    ''' <summary>
+    ''' Writes the picture to fileName in ImageFormat: JPEG as it is, PDF as one page that holds it
+    ''' as a JPEG image, WMF as a placeable metafile that holds it as a device-independent bitmap.
+    ''' </summary>
+    Public Sub SaveImage(ByVal fileName As String, ByVal picture As Bitmap)
+        Select Case ImageFormat
+            Case ImageFormat.Jpg : picture.Save(fileName, Imaging.ImageFormat.Jpeg)
+            Case ImageFormat.Pdf : IO.File.WriteAllBytes(fileName, PdfPage(picture))
+            Case ImageFormat.Wmf : IO.File.WriteAllBytes(fileName, PlaceableMetafile(picture))
+        End Select
+    End Sub
+
+    Private Shared Function PdfPage(ByVal picture As Bitmap) As Byte()
+        Dim jpeg As New IO.MemoryStream()
+        picture.Save(jpeg, Imaging.ImageFormat.Jpeg)
+        Dim w As Integer = picture.Width, h As Integer = picture.Height
+        Dim content As String = String.Format("q {0} 0 0 {1} 0 0 cm /Im1 Do Q", w, h)
+        Dim objects As String() = {
+            "<< /Type /Catalog /Pages 2 0 R >>",
+            "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
+            String.Format("<< /Type /Page /Parent 2 0 R /MediaBox [0 0 {0} {1}] /Resources << /XObject << /Im1 4 0 R >> >> /Contents 5 0 R >>", w, h),
+            String.Format("<< /Type /XObject /Subtype /Image /Width {0} /Height {1} /ColorSpace /DeviceRGB /BitsPerComponent 8 /Filter /DCTDecode /Length {2} >>", w, h, jpeg.Length),
+            String.Format("<< /Length {0} >>", content.Length)}
+        Dim streams As Byte()() = {Nothing, Nothing, Nothing, jpeg.ToArray(), System.Text.Encoding.ASCII.GetBytes(content)}
+        Dim pdf As New IO.MemoryStream()
+        Dim write = Sub(text As String) pdf.Write(System.Text.Encoding.ASCII.GetBytes(text), 0, text.Length)
+        Dim offsets As New List(Of Long)
+        write("%PDF-1.4" & vbLf)
+        For i = 0 To objects.Length - 1
+            offsets.Add(pdf.Position)
+            write((i + 1) & " 0 obj" & vbLf & objects(i) & vbLf)
+            If streams(i) IsNot Nothing Then
+                write("stream" & vbLf)
+                pdf.Write(streams(i), 0, streams(i).Length)
+                write(vbLf & "endstream" & vbLf)
+            End If
+            write("endobj" & vbLf)
+        Next
+        Dim xref As Long = pdf.Position
+        write("xref" & vbLf & "0 " & (objects.Length + 1) & vbLf & "0000000000 65535 f " & vbLf)
+        For Each offset In offsets
+            write(offset.ToString("0000000000") & " 00000 n " & vbLf)
+        Next
+        write("trailer" & vbLf & "<< /Size " & (objects.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
+        Return pdf.ToArray()
+    End Function
+
+    Private Shared Function PlaceableMetafile(ByVal picture As Bitmap) As Byte()
+        Dim bmp As New IO.MemoryStream()
+        Using rgb As New Bitmap(picture.Width, picture.Height, Imaging.PixelFormat.Format24bppRgb)
+            Using g As Graphics = Graphics.FromImage(rgb)
+                g.DrawImage(picture, 0, 0)
+            End Using
+            rgb.Save(bmp, Imaging.ImageFormat.Bmp)
+        End Using
+        Dim dib As Byte() = bmp.ToArray().Skip(14).ToArray() ' the BMP file less its 14-byte file header
+        Dim w As Short = picture.Width, h As Short = picture.Height
+        Dim stretchWords As Integer = 14 + dib.Length \ 2
+        Dim wmf As New IO.MemoryStream(), wr As New IO.BinaryWriter(wmf)
+        ' Placeable header: key, handle, bounds, 96 units per inch, reserved, then the XOR checksum.
+        Dim sum As UShort = 0
+        For Each word As UShort In {&HCDD7US, &H9AC6US, 0US, 0US, 0US, CUShort(w), CUShort(h), 96US, 0US, 0US}
+            wr.Write(word)
+            sum = sum Xor word
+        Next
+        wr.Write(sum)
+        ' Metafile header: in memory, 9 words, version 3, size in words, no objects, largest record.
+        wr.Write(1US) : wr.Write(9US) : wr.Write(&H300US) : wr.Write(CUInt(9 + 5 + 5 + stretchWords + 3))
+        wr.Write(0US) : wr.Write(CUInt(stretchWords)) : wr.Write(0US)
+        wr.Write(5UI) : wr.Write(&H20BUS) : wr.Write(0S) : wr.Write(0S) ' SETWINDOWORG
+        wr.Write(5UI) : wr.Write(&H20CUS) : wr.Write(h) : wr.Write(w) ' SETWINDOWEXT
+        ' STRETCHDIB with SRCCOPY: source height, width, y, x, then the same for the destination.
+        wr.Write(CUInt(stretchWords)) : wr.Write(&HF43US) : wr.Write(&HCC0020UI) : wr.Write(0US)
+        For Each value As Short In {h, w, 0S, 0S, h, w, 0S, 0S}
+            wr.Write(value)
+        Next
+        wr.Write(dib)
+        wr.Write(3UI) : wr.Write(0US) ' EOF
+        Return wmf.ToArray()
+    End Function
+
+    Private Sub Draw(ByVal g As Graphics)
         g.Clear(If(Background.Color.IsEmpty, Color.White, Background.Color))
         Dim font As Font = Me.Font
         Dim xs As New List(Of Double), ys As New List(Of Double)

@@ -82,7 +82,12 @@ Module UI
     End Sub
 
     Private Sub AnswerDialog(ByVal dialog As Form, ByVal reply As Object)
-        If TypeOf reply Is DialogResult Then
+        Const Hidden = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim owner As Object = dialog.GetType().GetField("owner", Hidden)?.GetValue(dialog)
+        If TypeOf owner Is FileDialog AndAlso TypeOf reply Is String Then
+            CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(owner), ComboBox).Text = CStr(reply)
+            CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(owner), Button).PerformClick()
+        ElseIf TypeOf reply Is DialogResult Then
             dialog.DialogResult = CType(reply, DialogResult)
         Else
             dialog.DialogResult = DialogResult.Cancel
