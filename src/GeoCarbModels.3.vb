@@ -313,6 +313,7 @@ Partial Public Class GeoCarbModels
         LENTON_COPSE = False
         LENTON_HYBRID = False
         SCION = False
+        Calvelia = False
         Threshold = False
         ProxyCO2 = False
         ModelCO2 = False

@@ -81,7 +81,11 @@ Module UI
         End Try
     End Sub
 
+    ''' <summary>The type names of the dialogs answered, in order.</summary>
+    Public Opened As New List(Of String)
+
     Private Sub AnswerDialog(ByVal dialog As Form, ByVal reply As Object)
+        Opened.Add(dialog.GetType().Name)
         Const Hidden = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim owner As Object = dialog.GetType().GetField("owner", Hidden)?.GetValue(dialog)
         If TypeOf owner Is FileDialog AndAlso TypeOf reply Is String Then
