@@ -424,7 +424,7 @@ Partial Class GeoCarb_Constants
         Me.Button4.TabIndex = 40
         Me.Button4.Text = "INCREASE all constants "
         Me.Button4.UseVisualStyleBackColor = True
-        Me.Button4.Visible = False
+        Me.Button4.Visible = True
         '
         'TextBox17
         '
