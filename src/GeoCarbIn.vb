@@ -405,7 +405,7 @@ Public Class GeoCarbIn
         DataGridView1.Columns("fR").DefaultCellStyle.Format = "N2"
         DataGridView1.Columns("eFR").DefaultCellStyle.Format = "N2"
 
-        DataGridView1.Columns("efl").DefaultCellStyle.Format = "N2"
+        DataGridView1.Columns("efL").DefaultCellStyle.Format = "N2"
 
         DataGridView1.Columns("fA_G").DefaultCellStyle.Format = "N2"
         DataGridView1.Columns("efA_G").DefaultCellStyle.Format = "N2"
@@ -418,9 +418,9 @@ Public Class GeoCarbIn
         DataGridView1.Columns("efAw_fA_G").DefaultCellStyle.ForeColor = Color.Blue
 
         DataGridView1.Columns("fd_G").DefaultCellStyle.Format = "N2"
-        DataGridView1.Columns("efd_G").DefaultCellStyle.Format = "N2"
+        DataGridView1.Columns("efD_G").DefaultCellStyle.Format = "N2"
         DataGridView1.Columns("fd_G").DefaultCellStyle.ForeColor = Color.Blue
-        DataGridView1.Columns("efd_G").DefaultCellStyle.ForeColor = Color.Blue
+        DataGridView1.Columns("efD_G").DefaultCellStyle.ForeColor = Color.Blue
 
         DataGridView1.Columns("RT").DefaultCellStyle.Format = "N2"
         DataGridView1.Columns("eRT").DefaultCellStyle.Format = "N2"
@@ -431,10 +431,10 @@ Public Class GeoCarbIn
         DataGridView1.Columns("eGEOG_G").DefaultCellStyle.ForeColor = Color.Blue
 
         DataGridView1.Columns("fSR").DefaultCellStyle.Format = "N2"
-        DataGridView1.Columns("efSR").DefaultCellStyle.Format = "N2"
+        DataGridView1.Columns("eFSR").DefaultCellStyle.Format = "N2"
 
-        DataGridView1.Columns("FC").DefaultCellStyle.Format = "N2"
-        DataGridView1.Columns("eFC").DefaultCellStyle.Format = "N2"
+        DataGridView1.Columns("fC").DefaultCellStyle.Format = "N2"
+        DataGridView1.Columns("efC").DefaultCellStyle.Format = "N2"
 
         Chart1.Visible = False
     End Sub
