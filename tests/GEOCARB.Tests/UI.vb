@@ -7,6 +7,7 @@ Imports System.Threading
 ''' </summary>
 Module UI
     Private Host As Control
+    Private LoopFailure As Exception
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
@@ -15,6 +16,8 @@ Module UI
                                 Host.CreateControl()
                                 Dim h = Host.Handle
                                 ready.Set()
+                                ' An exception that reaches the message loop fails the running step.
+                                AddHandler Application.ThreadException, Sub(sender, e) LoopFailure = e.Exception
                                 Application.Run()
                             End Sub)
         t.SetApartmentState(ApartmentState.STA)
@@ -29,13 +32,16 @@ Module UI
             If Host Is Nothing Then Start()
         End SyncLock
         Dim failure As Exception = Nothing
-        Host.Invoke(New MethodInvoker(Sub()
-                                          Try
-                                              stepToRun()
-                                          Catch ex As Exception
-                                              failure = ex
-                                          End Try
-                                      End Sub))
+        LoopFailure = Nothing
+        Dim done = Host.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              stepToRun()
+                                                          Catch ex As Exception
+                                                              failure = ex
+                                                          End Try
+                                                      End Sub))
+        If Not done.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("The step did not finish.")
+        If failure Is Nothing Then failure = LoopFailure
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
