@@ -3,27 +3,6 @@ Imports System.IO
 ''' <summary>The constants editor, Error Setting and Configure, each opened from the main window.</summary>
 Public Class DialogTests
 
-    ''' <summary>Clicks the menu item, acts on the dialog of type T once it shows, then closes it.</summary>
-    Private Shared Sub InDialog(Of T As Form)(ByVal item As ToolStripMenuItem, ByVal act As Action(Of T))
-        Dim failure As Exception = Nothing
-        Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-            Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-            If dialog Is Nothing Then Return
-            timer.Stop()
-            Try
-                act(dialog)
-            Catch ex As Exception
-                failure = ex
-            End Try
-            dialog.Close()
-        End Sub
-        timer.Start()
-        item.PerformClick()
-        timer.Stop()
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
     ''' <summary>The value and two-sigma boxes, in the order ACT, VNV, NV, LIFE, GYM, FERT, deltaT2X, GLAC.</summary>
     Private Shared Function Boxes(ByVal d As GeoCarb_Constants) As String
         Return String.Join(" ", {d.TextBox1, d.TextBox2, d.TextBox4, d.TextBox3, d.TextBox8, d.TextBox7, d.TextBox6, d.TextBox5,
@@ -39,7 +18,7 @@ Public Class DialogTests
         UI.Run(Sub()
             Dim form = UI.MainWindow()
             Dim shown As String = Nothing
-            InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d) shown = Boxes(d))
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d) shown = Boxes(d))
             Assert.Equal("0.09 0.02 5 2 0.0075 0.003 0.5 0.08 0.875 0.1 0.4 0.15 3 0.8 2 0.4", shown)
             form.Close()
         End Sub)
@@ -55,7 +34,7 @@ Public Class DialogTests
             Dim form = UI.MainWindow()
             form.Button1.PerformClick()
             Dim before = GeoCO2(1)
-            InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
                 d.TextBox14.Text = "4"
                 d.TextBox9.Text = "0.2"
                 d.SaveInputFileToolStripMenuItem.PerformClick()
@@ -76,7 +55,7 @@ Public Class DialogTests
         Dim saved = File.ReadAllBytes(work)
         UI.Run(Sub()
             Dim form = UI.MainWindow()
-            InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
                 d.TextBox14.Text = "4"
                 Using held As New FileStream(work, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
                     Assert.ThrowsAny(Of IOException)(Sub() d.SaveInputFileToolStripMenuItem.PerformClick())
@@ -96,7 +75,7 @@ Public Class DialogTests
             Dim form = UI.MainWindow()
             File.Copy(Path.Combine(folder, "Library", "Latest", "GEOCARB_input_summaries.csv"), work, True)
             form.TextBox4.Text = "5"
-            InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d) d.RestoreToDefaultValuesToolStripMenuItem.PerformClick())
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d) d.RestoreToDefaultValuesToolStripMenuItem.PerformClick())
             Assert.Equal({"3", "2", "6"}, {form.TextBox4.Text, form.TextBox5.Text, form.TextBox6.Text})
             form.Close()
         End Sub)
@@ -108,7 +87,7 @@ Public Class DialogTests
         UI.Run(Sub()
             Dim form = UI.MainWindow()
             Dim shown As String = Nothing
-            InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
                 d.Button4.PerformClick()
                 shown = Boxes(d)
             End Sub)
@@ -124,7 +103,7 @@ Public Class DialogTests
             Dim form = UI.MainWindow()
             Dim shown As String = Nothing
             Try
-                InDialog(Of SimpleErrors)(form.ErrorSettingToolStripMenuItem, Sub(d)
+                UI.InDialog(Of SimpleErrors)(form.ErrorSettingToolStripMenuItem, Sub(d)
                     Dim ticks = d.Controls.OfType(Of CheckBox)()
                     shown = d.TextBox1.Text & " " & ticks.Count(Function(c) c.Checked)
                     d.TextBox1.Text = "10"
@@ -140,7 +119,7 @@ Public Class DialogTests
                 Assert.True(Geo_Errpluss(1) > 0)
             Finally
                 form.Errors.Checked = False
-                InDialog(Of SimpleErrors)(form.ErrorSettingToolStripMenuItem, Sub(d)
+                UI.InDialog(Of SimpleErrors)(form.ErrorSettingToolStripMenuItem, Sub(d)
                     d.TextBox1.Text = "4"
                     For Each c In d.Controls.OfType(Of CheckBox)()
                         c.Checked = True
@@ -162,7 +141,7 @@ Public Class DialogTests
             UI.Run(Sub()
                 Dim form = UI.MainWindow()
                 Dim shown As String() = Nothing
-                InDialog(Of Configure)(form.ConfigureToolStripMenuItem, Sub(d)
+                UI.InDialog(Of Configure)(form.ConfigureToolStripMenuItem, Sub(d)
                     shown = d.TextBox1.Lines
                     d.TextBox1.Text &= Environment.NewLine & "echo edited > edited.txt"
                     d.Button1.PerformClick()

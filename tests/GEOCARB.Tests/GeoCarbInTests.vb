@@ -4,50 +4,16 @@ Public Class GeoCarbInTests
     Private Shared ReadOnly Folder As String = My.Application.Info.DirectoryPath
     Private Shared ReadOnly Arrays As String = Path.Combine(Folder, "GEOCARB_input_arrays.csv")
 
-    ''' <summary>
-    ''' Opens GeoCarbIn from the main window's Edit > Input Arrays, runs work on it and closes it. Each
-    ''' other modal form that opens meanwhile takes the next reply: a DialogResult, or a Sub given the
-    ''' form. Mono does not tick a timer again while its Tick runs, so the replies have their own.
-    ''' The forms are disposed while the main window lives: Mono's finalizer fails to.
-    ''' </summary>
+    ''' <summary>Opens GeoCarbIn from the main window's Edit > Input Arrays and runs work on it.</summary>
     Private Shared Sub InEditor(ByVal work As Action(Of GeoCarbIn), ParamArray replies() As Object)
-        Dim answers As New Queue(Of Object)(replies), shown As New List(Of Form), failure As Exception = Nothing
-        Dim start As New Timer With {.Interval = 100}, answer As New Timer With {.Interval = 100}
-        AddHandler start.Tick,
-            Sub()
-                Dim editor = Application.OpenForms.OfType(Of GeoCarbIn)().FirstOrDefault()
-                If editor Is Nothing Then Return
-                start.Stop()
-                shown.Add(editor)
-                Try
-                    work(editor)
-                Catch ex As Exception
-                    failure = ex
-                End Try
-                editor.Close()
-            End Sub
-        AddHandler answer.Tick,
-            Sub()
-                Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
-                If top Is Nothing OrElse TypeOf top Is GeoCarbIn Then Return
-                shown.Add(top)
-                Dim reply As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
-                If TypeOf reply Is DialogResult Then top.DialogResult = CType(reply, DialogResult) Else CType(reply, [Delegate]).DynamicInvoke(top)
-            End Sub
         UI.Run(Sub()
                    Dim main = UI.MainWindow()
-                   start.Start()
-                   answer.Start()
                    Try
-                       main.InoutArraysToolStripMenuItem.PerformClick()
+                       UI.InDialog(main.InoutArraysToolStripMenuItem, work, replies)
                    Finally
-                       start.Stop()
-                       answer.Stop()
-                       shown.ForEach(Sub(f) f.Dispose())
                        main.Close()
                    End Try
                End Sub)
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
     ''' <summary>Types text into a grid cell as a user does.</summary>

@@ -64,6 +64,48 @@ Module UI
     End Function
 
     ''' <summary>
+    ''' Clicks the item, runs act on the dialog of type T once it shows, then closes it. Each other
+    ''' modal form that opens meanwhile takes the next reply: a DialogResult, or a Sub given the
+    ''' form. Mono does not tick a timer again while its Tick runs, so the replies have their own.
+    ''' The forms are disposed while the main window lives: Mono's finalizer fails to.
+    ''' </summary>
+    Sub InDialog(Of T As Form)(ByVal item As ToolStripItem, ByVal act As Action(Of T), ParamArray replies() As Object)
+        Dim answers As New Queue(Of Object)(replies), shown As New List(Of Form), failure As Exception = Nothing
+        Dim start As New System.Windows.Forms.Timer With {.Interval = 100}, answer As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler start.Tick,
+            Sub()
+                Dim dialog = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                If dialog Is Nothing Then Return
+                start.Stop()
+                shown.Add(dialog)
+                Try
+                    act(dialog)
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                dialog.Close()
+            End Sub
+        AddHandler answer.Tick,
+            Sub()
+                Dim top = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
+                If top Is Nothing OrElse TypeOf top Is T Then Return
+                shown.Add(top)
+                Dim reply As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.Cancel)
+                If TypeOf reply Is DialogResult Then top.DialogResult = CType(reply, DialogResult) Else CType(reply, [Delegate]).DynamicInvoke(top)
+            End Sub
+        start.Start()
+        answer.Start()
+        Try
+            item.PerformClick()
+        Finally
+            start.Stop()
+            answer.Stop()
+            shown.ForEach(Sub(f) f.Dispose())
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>
     ''' Answers each modal dialog that opens while the step runs: a message box with the given
     ''' button, a file dialog with the given path.
     ''' </summary>
