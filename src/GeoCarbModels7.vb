@@ -8,8 +8,14 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
-    Private Sub BinError_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BinError.CheckedChanged, CheckCOPSE.CheckedChanged, CheckCOPSEH.CheckedChanged, CheckGEOCLIM.CheckedChanged, CheckSION.CheckedChanged, CheckM21.CheckedChanged, CheckRoyer.CheckedChanged, CheckLOESS.CheckedChanged, CheckRunningMean.CheckedChanged, CheckPaleosols.CheckedChanged, CheckStomata.CheckedChanged, CheckLiverworts.CheckedChanged, CheckAlkenones.CheckedChanged, CheckBoron.CheckedChanged, CheckPlankton.CheckedChanged, CheckMODEL.CheckedChanged, CheckBox3.CheckedChanged, NumericUpDown1.ValueChanged, RadioOxygen.CheckedChanged, RadioTemp.CheckedChanged
+    Private Sub BinError_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BinError.CheckedChanged, CheckCOPSE.CheckedChanged, CheckCOPSEH.CheckedChanged, CheckGEOCLIM.CheckedChanged, CheckSION.CheckedChanged, CheckM21.CheckedChanged, CheckRoyer.CheckedChanged, CheckLOESS.CheckedChanged, CheckRunningMean.CheckedChanged, CheckPaleosols.CheckedChanged, CheckStomata.CheckedChanged, CheckLiverworts.CheckedChanged, CheckAlkenones.CheckedChanged, CheckBoron.CheckedChanged, CheckPlankton.CheckedChanged, CheckMODEL.CheckedChanged, CheckBox3.CheckedChanged, NumericUpDown1.ValueChanged
         ' Redraws on both check and uncheck.
+        Refresh_chart()
+    End Sub
+
+    Private Sub RadioOxygen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioOxygen.CheckedChanged, RadioTemp.CheckedChanged
+        ' The lower chart's axis label and range follow the picked quantity before the redraw.
+        chart_2_setup()
         Refresh_chart()
     End Sub
 

@@ -75,12 +75,16 @@ Public Class OverlayTests
                    Dim form = UI.MainWindow()
                    form.Button1.PerformClick()
                    form.RadioTemp.Checked = True
+                   Assert.Equal("SST-GAT Temperature (degrees)", form.Chart2.YAxis.Label.Text)
+                   Assert.Equal(50.0, form.Chart2.YAxis.Maximum)
                    Assert.Equal(2, form.Chart2.SeriesCollection.Count)
                    Assert.Equal(Color.Blue, form.Chart2.SeriesCollection(0).DefaultElement.Color)
                    Assert.Equal(SST_Temp(1), form.Chart2.SeriesCollection(0).Elements(0).YValue)
                    Assert.Equal(2, form.Chart2.SeriesCollection(0).Elements(0).SubValues.Count)
                    Assert.Equal(GAT_Temp(1), form.Chart2.SeriesCollection(1).Elements(0).YValue)
                    form.RadioOxygen.Checked = True
+                   Assert.Equal("Atmospheric Oxygen (percent)", form.Chart2.YAxis.Label.Text)
+                   Assert.Equal(35.0, form.Chart2.YAxis.Maximum)
                    Assert.Equal(GeoO2(1), form.Chart2.SeriesCollection(0).Elements(0).YValue)
                    form.TextBox2.Text = "3000"
                    form.TextBox3.Text = "300"
