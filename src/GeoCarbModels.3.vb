@@ -264,7 +264,7 @@ Partial Public Class GeoCarbModels
                 Askfile = gm_pat & "\Proxies\CO2_Proxy_Means_Foster2017.csv"
                 ProxySource = "Foster2017 5-proxy"
                 Proxy_Foster(Askfile)
-                Draw_XY("Proxy Means", Proxy_Lines, PAge, PCO2, Geo_Errminus, Geo_Errpluss)
+                Draw_XY("Proxy Means", Proxy_Lines, PAge, PCO2, Geo_Errpluss, Geo_Errminus)
         End Select
         ' FileSet 1 is drawn here, after the Select, while FileSet 7 is drawn inside its Case.
         ' FileSets 4 and 5 rely on the Pvalg calls below.

@@ -43,6 +43,13 @@ Public Class OverlayTests
                        Assert.NotEmpty(points.Elements)
                        proxy.Item1.Checked = False
                    Next
+                   ' Foster's means: the bar runs from the file's low to its high.
+                   Dim means As String() = File.ReadAllLines(Path.Combine(gm_pat, "Proxies", "CO2_Proxy_Means_Foster2017.csv"))(1).Split(","c)
+                   form.CheckLOESS.Checked = True
+                   Dim mean = form.Chart1.SeriesCollection(0).Elements(0)
+                   Assert.Equal(Val(means(3)), mean.YValue + mean.SubValues(0).Offset, 6)
+                   Assert.Equal(Val(means(2)), mean.YValue + mean.SubValues(1).Offset, 6)
+                   form.CheckLOESS.Checked = False
                    Dim binned As String() = File.ReadAllLines(Path.Combine(gm_pat, "Proxies", "Royer2018_VC_PP_Binned10_CO2.csv"))(1).Split(","c)
                    form.CheckRunningMean.Checked = True
                    Assert.Equal(Val(binned(2)) / Math.Sqrt(Val(binned(3))) * 1.96, form.Chart1.SeriesCollection(0).Elements(0).SubValues(0).Offset, 6)
