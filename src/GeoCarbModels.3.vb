@@ -399,6 +399,8 @@ Partial Public Class GeoCarbModels
                 Geo_Errpluss(j) = GeoCO_0975(j) - GeoCO2(j)
                 GeoO_025(j) = 0
                 GeoO_0975(j) = 0
+                Geo_O_Errminus(j) = 0
+                Geo_O_Errpluss(j) = 0
             ElseIf SCION Then
                 final_pos = 20
                 GeoAge(j) = Geo(1)

@@ -24,6 +24,12 @@ Public Class OverlayTests
                        model.Item1.Checked = False
                        Assert.Empty(form.Chart1.SeriesCollection)
                    Next
+                   ' M12 has no O2 bounds, so its O2 points carry no bars from Royer's drawn before it.
+                   form.CheckRoyer.Checked = True
+                   form.CheckM21.Checked = True
+                   Assert.All(form.Chart2.SeriesCollection(0).Elements, Sub(point) Assert.All(point.SubValues, Sub(bar) Assert.Equal(0.0, bar.Offset)))
+                   form.CheckRoyer.Checked = False
+                   form.CheckM21.Checked = False
                    form.BernerToolStripMenuItem.PerformClick()
                    Assert.Equal(Library_CO2_O2(1, 2), form.Chart1.SeriesCollection(0).Elements(0).YValue)
                    form.Close()
