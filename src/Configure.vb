@@ -13,7 +13,7 @@ Public Class Configure
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         File.WriteAllLines(SystemFile, TextBox1.Lines)
-        SystemFileText = TextBox1.Lines(0)
+        SystemFileText = If(TextBox1.Lines.Length > 0, TextBox1.Lines(0), "")
         Me.Close()
     End Sub
 

@@ -148,6 +148,11 @@ Public Class DialogTests
                 End Sub)
                 Assert.Equal(lines, shown)
                 form.Button1.PerformClick()
+                UI.InDialog(Of Configure)(form.ConfigureToolStripMenuItem, Sub(d)
+                    d.TextBox1.Text = ""
+                    d.Button1.PerformClick()
+                End Sub)
+                Assert.Equal("", SystemFileText)
                 form.Close()
             End Sub)
             Assert.True(File.Exists(Path.Combine(folder, "edited.txt")))
