@@ -110,6 +110,13 @@ Public Class GeoCarbIn
         ' table makes the row lookup throw.
         For I = 0 To DV.Count - 1
 
+            Value = DV.Item(I)("Age")
+            J = 1
+            If IsDBNull(Value) Then
+                GeoIN(J, I + 1) = 0
+            Else
+                GeoIN(J, I + 1) = Value
+            End If
             Value = DV.Item(I)("Sr")
             J = 2
             If IsDBNull(Value) Then
@@ -552,6 +559,7 @@ Public Class GeoCarbIn
 
         ' Marker bounds are in negated Ma: 260 to 330 Ma, 444 to 446 Ma and 0 to 30 Ma.
         Dim m_RegionLPIA As New AxisMarker("LPIA", New Background(Color.FromArgb(100, Color.LightBlue)), -260, -330)
+        Chart1.XAxis.Markers.Clear()
         Chart1.XAxis.Markers.Add(m_RegionLPIA)
         Dim m_RegionHirnantian As New AxisMarker("Hirnantian", New Background(Color.FromArgb(100, Color.LightBlue)), -446, -444)
         Chart1.XAxis.Markers.Add(m_RegionHirnantian)
@@ -659,14 +667,11 @@ Public Class GeoCarbIn
         arrayInput = gm_pat & "\GEOCARB_input_arrays.csv"
         parameterInput = gm_pat & "\GEOCARB_input_summaries.csv"
 
-        ' File.Copy here does not overwrite, so the working files are deleted first. File.Delete
-        ' does nothing when a file is already absent.
-        System.IO.File.Delete(gm_pat & "\GEOCARB_input_arrays.csv")
-        System.IO.File.Delete(gm_pat & "\GEOCARB_input_summaries.csv")
-        ' Only the arrays file is checked. If it is missing from the library, the working files
-        ' stay deleted and nothing is reloaded. If only the summaries file is missing, the second
-        ' Copy throws after the arrays file has been copied.
-        If File.Exists(arrayLibrary) = True Then
+        ' File.Copy here does not overwrite, so the working files are deleted first, and only when
+        ' the library holds both files; otherwise the working files stay and nothing is reloaded.
+        If File.Exists(arrayLibrary) = True And File.Exists(parameterLibrary) = True Then
+            System.IO.File.Delete(gm_pat & "\GEOCARB_input_arrays.csv")
+            System.IO.File.Delete(gm_pat & "\GEOCARB_input_summaries.csv")
             System.IO.File.Copy(arrayLibrary, arrayInput)
             System.IO.File.Copy(parameterLibrary, parameterInput)
             ' Reloads from the newly copied files so GeoIN and the grid match them.
@@ -1210,12 +1215,13 @@ Public Class GeoCarbIn
         If savefile.ShowDialog() = DialogResult.OK Then
             path = savefile.FileName
             Me.DrawToBitmap(screenshot, New Rectangle(0, 0, Me.Width, Me.Height))
-            screenshot.Save(path)
-            screenshot.Dispose()
+            screenshot.Save(path, System.Drawing.Imaging.ImageFormat.Bmp)
         Else
             path = ""
 
         End If
+        screenshot.Dispose()
+        savefile.Dispose()
 
     End Sub
 

@@ -144,7 +144,7 @@ Partial Public Class GeoCarbModels
             FileClose(GEOCARB_OUT_FileNum)
         Catch
             FileClose(GEOCARB_OUT_FileNum)
-            GEOCARB_OUT_Lines = 0
+            Library_Lines = 0
             TextBox1.Text = "ERROR READING: " & GEOCARB_OUT_File & "  (File Open in Excel?)"
         End Try
     End Sub
@@ -202,6 +202,8 @@ Partial Public Class GeoCarbModels
                 Geo_Errpluss(j) = GeoCO_0975(j) - GeoCO2(j)
                 GeoO_025(j) = 0
                 GeoO_0975(j) = 0
+                Geo_O_Errminus(j) = 0
+                Geo_O_Errpluss(j) = 0
             ElseIf SCION Then
                 v = 20
                 GeoAge(j) = dummy(1)
@@ -363,6 +365,7 @@ Partial Public Class GeoCarbModels
         ' wider LightBlue one.
         Dim AM1 As AxisMarker
         AM1 = New AxisMarker("", New Background(Color.FromArgb(100, Color.LightBlue)), -450, -440)
+        Chart1.XAxis.Markers.Clear()
         Chart1.XAxis.Markers.Add(AM1)
 
         Dim AM2 As AxisMarker
@@ -497,6 +500,7 @@ AA:
 BB:
         Dim AM1 As AxisMarker
         AM1 = New AxisMarker("Hirnantian", New Background(Color.FromArgb(100, Color.LightBlue)), -450, -440)
+        Chart2.XAxis.Markers.Clear()
         Chart2.XAxis.Markers.Add(AM1)
 
         Dim AM2 As AxisMarker

@@ -123,11 +123,11 @@ Partial Public Class GeoCarbModels
     End Sub
 
     Private Sub proxyprepare()
-        Dim Askfile As String
+        Dim Askfile As String = gm_pat & "\Proxies\Royer2018_VC_PP_Binned10_CO2.csv"
+        GeoModelPlot = False
         chart_setup()
         ProxySource = "Royer2018"
         proxy(Askfile)
-        GeoModelPlot = False
         Draw_XY("Binned Proxies", Proxy_Lines, PAge, PCO2, PErr, PErr)
     End Sub
 
@@ -446,7 +446,7 @@ Partial Public Class GeoCarbModels
     ''' Fills the same arrays as DoModelLibrary with the same column mapping, but does not draw
     ''' them.
     ''' </summary>
-    Private Sub DoExelFile(ByVal valg As Integer, ByVal WithCO2Errors As Boolean, ByVal WithO2Errors As Boolean, ByVal O2Data As Boolean)
+    Private Sub DoExelFile(ByVal valg As Integer, ByRef WithCO2Errors As Boolean, ByRef WithO2Errors As Boolean, ByRef O2Data As Boolean)
         Dim Geo(30) As Double
         Dim i, j, aa, Lastplace, final_pos, xa As Integer
         falsify()

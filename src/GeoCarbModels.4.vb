@@ -251,6 +251,7 @@ Partial Public Class GeoCarbModels
         Catch
             FileClose()
             OPENSAVE.SST_N = 0
+            OPENSAVE.GAT_N = 0
             TextBox1.Text = "ERROR READING FILE " & OPENSAVE.gm_pat & "\Temperature\SST_5Ma_Binns_Latitude 0_30 and GAT_Scotese2021_5Ma_Intervals.csv"
             Exit Sub
         End Try
@@ -485,11 +486,11 @@ Partial Public Class GeoCarbModels
         If saveFile1.ShowDialog = Windows.Forms.DialogResult.OK Then
             FileNameQualified = saveFile1.FileName
             Me.DrawToBitmap(bmpFormImage, New Rectangle(0, 0, Me.Width, Me.Height))
-            bmpFormImage.Save(FileNameQualified)
-            bmpFormImage.Dispose()
+            bmpFormImage.Save(FileNameQualified, System.Drawing.Imaging.ImageFormat.Bmp)
         Else
             FileNameQualified = ""
         End If
+        bmpFormImage.Dispose()
 
     End Sub
 
@@ -741,13 +742,13 @@ Partial Public Class GeoCarbModels
             Destination_input = selectedPath & "\GEOCARB_input_arrays.csv"
             Destination_summary = selectedPath & "\GEOCARB_input_summaries.csv"
             Destination_output = selectedPath & "\GEOCARB_output.csv"
-            'DELETE CURRENTS
-            System.IO.File.Delete(Destination_input)
-            System.IO.File.Delete(Destination_summary)
-            System.IO.File.Delete(Destination_output)
-            ' The destination files are deleted even when the input source is missing. In that
-            ' case nothing is copied and no message is shown.
-            If System.IO.File.Exists(Source_input) Then
+            ' The destination files are deleted and replaced only when all three sources exist.
+            ' Otherwise nothing is copied and no message is shown.
+            If System.IO.File.Exists(Source_input) And System.IO.File.Exists(Source_summary) And System.IO.File.Exists(Source_output) Then
+                'DELETE CURRENTS
+                System.IO.File.Delete(Destination_input)
+                System.IO.File.Delete(Destination_summary)
+                System.IO.File.Delete(Destination_output)
                 System.IO.File.Copy(Source_input, Destination_input)
                 System.IO.File.Copy(Source_summary, Destination_summary)
                 System.IO.File.Copy(Source_output, Destination_output)

@@ -233,13 +233,10 @@ Partial Public Class GeoCarbModels
         Dim standardsummary As String
         standardsummary = gm_pat + "\GEOCARB_input_summaries.csv"
         ' copy model input file into my geocarb
-        File.Delete(standardArray)
-        ' The working inputs are removed even when no copy follows. If the source arrays file is
-        ' absent, the model is left without input files.
-        File.Delete(standardsummary)
-        ' Only the arrays file is checked. A missing summaries file at liblocation makes the
-        ' second File.Copy throw.
-        If File.Exists(copyarrayfile) Then
+        ' The working inputs are removed only when liblocation holds both files to replace them.
+        If File.Exists(copyarrayfile) And File.Exists(copysummaryFile) Then
+            File.Delete(standardArray)
+            File.Delete(standardsummary)
             File.Copy(copyarrayfile, geoarrayfile)
             File.Copy(copysummaryFile, geosummaryfile)
         End If

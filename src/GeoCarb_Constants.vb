@@ -107,9 +107,8 @@ Public Class GeoCarb_Constants
         Save_Summaries()
         GeoCarbModels.TextBox4.Text = TextBox14.Text
         GeoCarbModels.TextBox5.Text = TextBox16.Text
-        ' CDbl throws on non-numeric text. Because this runs after Save_Summaries, the file is
-        ' already saved and the form stays open.
-        ClimateSensitivity = CDbl(TextBox14.Text)
+        ' The main window's box has already fallen back to 3 on an empty, zero or non-numeric entry.
+        ClimateSensitivity = Val(GeoCarbModels.TextBox4.Text)
         changeInputs = "no"
         ' Val gives 0 for non-numeric text. With 3 in TextBox14 and 2 in TextBox16, TextBox6 shows
         ' 6.
@@ -179,9 +178,8 @@ Public Class GeoCarb_Constants
             Dim DestFile As String = gm_pat + "\GEOCARB_input_summaries.csv"
             Dim ResetFile As String = gm_pat + "\GEOCARB_input_summaries.csv"
             ' File.Copy without overwrite fails if the destination exists, so the working file is
-            ' deleted first. If the library copy is missing, the working file is deleted and not
-            ' replaced.
-            If System.IO.File.Exists(ResetFile) = True Then
+            ' deleted first, and only when the library copy is there to replace it.
+            If System.IO.File.Exists(ResetFile) = True And System.IO.File.Exists(SourceFile) = True Then
                 System.IO.File.Delete(ResetFile)
             End If
             If System.IO.File.Exists(SourceFile) = True Then

@@ -45,6 +45,11 @@ Public Class DialogTests
             Assert.Equal(others(Path.Combine(folder, "Library", "M12", "GEOCARB_input_summaries.csv")), others(work))
             form.Button1.PerformClick()
             Assert.True(GeoCO2(1) < before)
+            UI.InDialog(Of GeoCarb_Constants)(form.UboutConstantsToolStripMenuItem, Sub(d)
+                d.TextBox14.Text = ""
+                d.SaveInputFileToolStripMenuItem.PerformClick()
+            End Sub)
+            Assert.Equal({"3", "6"}, {form.TextBox4.Text, form.TextBox6.Text})
             form.Close()
         End Sub)
     End Sub

@@ -77,6 +77,7 @@ Public Class GeoCarbInTests
         Dim said As String = Nothing
         InEditor(Sub(f)
             Edit(f, 57, "fC", "0.5")
+            Edit(f, 57, "Age", "2")
             f.SaveInputFileToolStripMenuItem.PerformClick()
             Assert.Equal("no", changeInputs)
         End Sub, Sub(box As Form)
@@ -87,7 +88,7 @@ Public Class GeoCarbInTests
         Dim lines = File.ReadAllLines(Arrays)
         Assert.Equal(59, lines.Length)
         Assert.All(lines, Sub(l) Assert.Equal(33, l.Split(","c).Length))
-        Assert.Equal("0.5", lines(58).Split(","c)(31))
+        Assert.Equal({"2", "0.5"}, lines(58).Split(","c).Where(Function(v, k) k = 0 Or k = 31))
     End Sub
 
     <Fact>
@@ -174,15 +175,17 @@ Public Class GeoCarbInTests
     End Sub
 
     <Fact>
-    Sub RestoreFromAFolderWithoutArraysDeletesTheWorkingFilesAndReloadsNothing()
-        Dim away = Path.Combine(Folder, "Library", "Latest", "GEOCARB_input_arrays.csv")
+    Sub RestoreFromAFolderWithoutSummariesKeepsTheWorkingFilesAndReloadsNothing()
+        Dim away = Path.Combine(Folder, "Library", "Latest", "GEOCARB_input_summaries.csv")
+        Dim kept = {Arrays, Path.Combine(Folder, "GEOCARB_input_summaries.csv")}
         Dim asked As Boolean = False
         File.Move(away, away & ".away")
         Try
             InEditor(Sub(f)
+                Dim before = kept.Select(Function(k) File.ReadAllBytes(k)).ToArray()
                 GeoIN(30, 1) = 9
                 f.LatestToolStripMenuItem.PerformClick()
-                Assert.False(File.Exists(Arrays) OrElse File.Exists(Path.Combine(Folder, "GEOCARB_input_summaries.csv")))
+                Assert.Equal(before, kept.Select(Function(k) File.ReadAllBytes(k)).ToArray())
                 Assert.Equal({58.0, 9.0}, {GeoIN_Lines, GeoIN(30, 1)})
             End Sub, Sub(box As Form)
                 asked = True

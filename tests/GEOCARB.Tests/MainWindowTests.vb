@@ -43,8 +43,12 @@ Public Class MainWindowTests
         Directory.CreateDirectory(folder)
         UI.Run(Sub()
                    Dim form = UI.MainWindow()
-                   form.Button1.PerformClick()
+                   File.WriteAllText(Path.Combine(folder, "GEOCARB_input_arrays.csv"), "earlier")
+                   File.Delete(Path.Combine(GEOCARB_NET2023.OPENSAVE.gm_pat, "GEOCARB_output.csv"))
                    form.FolderBrowserDialog1.SelectedPath = folder
+                   UI.Answer(New List(Of Object) From {DialogResult.OK}, Sub() form.ExportToExcelToolStripMenuItem.PerformClick())
+                   Assert.Equal("earlier", File.ReadAllText(Path.Combine(folder, "GEOCARB_input_arrays.csv")))
+                   form.Button1.PerformClick()
                    UI.Answer(New List(Of Object) From {DialogResult.OK, DialogResult.OK}, Sub() form.ExportToExcelToolStripMenuItem.PerformClick())
                    UI.Answer(New List(Of Object) From {Path.Combine(folder, "w.bmp")}, Sub() form.SaveToBitmapToolStripMenuItem.PerformClick())
                    UI.Answer(New List(Of Object) From {Path.Combine(folder, "p.csv")}, Sub() form.SaveAllPlottedDataToExcelToolStripMenuItem.PerformClick())

@@ -104,6 +104,16 @@ Public Class ModelRunTests
                        Assert.Equal("3", form.TextBox4.Text)
                        Assert.Equal("6", form.TextBox6.Text)
                    Next
+                   Dim away As String = Path.Combine(gm_pat, "Library", "MyOwn", "GEOCARB_input_summaries.csv")
+                   File.Move(away, away & ".away")
+                   Try
+                       form.MyOwnToolStripMenuItem.PerformClick()
+                   Finally
+                       File.Move(away & ".away", away)
+                   End Try
+                   For Each name In {"GEOCARB_input_arrays.csv", "GEOCARB_input_summaries.csv"}
+                       Assert.Equal(File.ReadAllText(Path.Combine(gm_pat, "Library", "Latest", name)), File.ReadAllText(Path.Combine(gm_pat, name)))
+                   Next
                    form.Close()
                End Sub)
     End Sub
