@@ -1,4 +1,0 @@
-Partial Class GeoCarbModels
-    Inherits System.Windows.Forms.Form
-
-End Class
