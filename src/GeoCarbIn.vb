@@ -519,7 +519,7 @@ Public Class GeoCarbIn
     ''' </summary>
     Private Sub Draw_XY(ByRef heading As String, ByVal parameter As Integer)
         Dim C As Integer
-        Dim series As Integer
+        Dim errorColumn As Integer
         Dim SC As New SeriesCollection
         Dim S As New Series
         Chart1.Visible = True
@@ -532,9 +532,9 @@ Public Class GeoCarbIn
                 ' For a value column, the next index is its error, drawn as symmetric offsets. A
                 ' value of 1.00 with error 0.10 gives bars reaching 1.10 and 0.90.
                 Case 2, 4, 6, 8, 10, 12, 14, 16, 18, 20, 22, 24, 26, 28, 30, 32
-                    series = parameter + 1
-                    e.SubValues.Add(SubValue.FromOffset(GeoIN(series, C)))
-                    e.SubValues.Add(SubValue.FromOffset(GeoIN(series, C) * -1))
+                    errorColumn = parameter + 1
+                    e.SubValues.Add(SubValue.FromOffset(GeoIN(errorColumn, C)))
+                    e.SubValues.Add(SubValue.FromOffset(GeoIN(errorColumn, C) * -1))
 
             End Select
             S.Elements.Add(e)

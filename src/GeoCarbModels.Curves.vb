@@ -116,34 +116,34 @@ Partial Public Class GeoCarbModels
 
 
     Private Sub Open_CO2_O2_Library()
-        Dim GEOCARB_OUT_FileNum As Integer
+        Dim LibraryFileNum As Integer
         Dim SourceInLine As String
-        Dim GEOCARB_filename As String = "library\LIBRARY_CO2_O2_Models.csv"
+        Dim Library_filename As String = "library\LIBRARY_CO2_O2_Models.csv"
         Dim i, j As Integer
         Dim rtext As String
 
         Try
-            GEOCARB_OUT_File = gm_pat & "\" & GEOCARB_filename
-            GEOCARB_OUT_FileNum = FreeFile() 'Finds an unused filehandle
-            FileOpen(GEOCARB_OUT_FileNum, GEOCARB_OUT_File, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
-            SourceInLine = LineInput(GEOCARB_OUT_FileNum) 'Read the first header line
+            GEOCARB_OUT_File = gm_pat & "\" & Library_filename
+            LibraryFileNum = FreeFile() 'Finds an unused filehandle
+            FileOpen(LibraryFileNum, GEOCARB_OUT_File, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+            SourceInLine = LineInput(LibraryFileNum) 'Read the first header line
             i = 1
-            Do While Not EOF(GEOCARB_OUT_FileNum) 'Reads until End Of File
+            Do While Not EOF(LibraryFileNum) 'Reads until End Of File
 
                 ' Each library row must hold exactly 22 fields. The column layout is read in
                 ' OPEN_GEOCARB_LIBRARY.
                 For j = 1 To 22
 
-                    Input(GEOCARB_OUT_FileNum, rtext)
+                    Input(LibraryFileNum, rtext)
                     Library_CO2_O2(i, j) = Val(rtext)
                 Next
                 i = i + 1
             Loop
             Library_Lines = i - 1
 
-            FileClose(GEOCARB_OUT_FileNum)
+            FileClose(LibraryFileNum)
         Catch
-            FileClose(GEOCARB_OUT_FileNum)
+            FileClose(LibraryFileNum)
             Library_Lines = 0
             TextBox1.Text = "ERROR READING: " & GEOCARB_OUT_File & "  (File Open in Excel?)"
         End Try
@@ -157,47 +157,47 @@ Partial Public Class GeoCarbModels
     ''' </summary>
     Private Sub OPEN_GEOCARB_LIBRARY()
         Dim i, j, pt As Integer
-        Dim dummy(30) As Double
+        Dim LibraryRow(30) As Double
         Dim v As Integer
 
         j = 1
         For i = 1 To Library_Lines
             For pt = 1 To 22
-                dummy(pt) = Library_CO2_O2(i, pt)
+                LibraryRow(pt) = Library_CO2_O2(i, pt)
             Next
 
             ' Flags are tested in order, so Berner wins over Royer, Royer over MD12, and so on.
             If Berner Then
-                GeoAge(j) = dummy(1)
-                GeoCO2(j) = dummy(2)
-                GeoCO_025(j) = dummy(3)
-                GeoCO_0975(j) = dummy(4)
-                GeoO2(j) = dummy(5)
-                GeoO_025(j) = dummy(6)
-                GeoO_0975(j) = dummy(7)
+                GeoAge(j) = LibraryRow(1)
+                GeoCO2(j) = LibraryRow(2)
+                GeoCO_025(j) = LibraryRow(3)
+                GeoCO_0975(j) = LibraryRow(4)
+                GeoO2(j) = LibraryRow(5)
+                GeoO_025(j) = LibraryRow(6)
+                GeoO_0975(j) = LibraryRow(7)
                 Geo_Errminus(j) = GeoCO2(j) - GeoCO_025(j)
                 Geo_Errpluss(j) = GeoCO_0975(j) - GeoCO2(j)
                 Geo_O_Errminus(j) = GeoO2(j) - GeoO_025(j)
                 Geo_O_Errpluss(j) = GeoO_0975(j) - GeoO2(j)
             ElseIf Royer Then
-                GeoAge(j) = dummy(1)
-                GeoCO2(j) = dummy(8)
-                GeoCO_025(j) = dummy(9)
-                GeoCO_0975(j) = dummy(10)
-                GeoO2(j) = dummy(11)
-                GeoO_025(j) = dummy(12)
-                GeoO_0975(j) = dummy(13)
+                GeoAge(j) = LibraryRow(1)
+                GeoCO2(j) = LibraryRow(8)
+                GeoCO_025(j) = LibraryRow(9)
+                GeoCO_0975(j) = LibraryRow(10)
+                GeoO2(j) = LibraryRow(11)
+                GeoO_025(j) = LibraryRow(12)
+                GeoO_0975(j) = LibraryRow(13)
                 Geo_Errminus(j) = GeoCO2(j) - GeoCO_025(j)
                 Geo_Errpluss(j) = GeoCO_0975(j) - GeoCO2(j)
                 Geo_O_Errminus(j) = GeoO2(j) - GeoO_025(j)
                 Geo_O_Errpluss(j) = GeoO_0975(j) - GeoO2(j)
             ElseIf MD12 Then
                 v = 14
-                GeoAge(j) = dummy(1)
-                GeoCO2(j) = dummy(v)
-                GeoCO_025(j) = dummy(v + 1)
-                GeoCO_0975(j) = dummy(v + 2)
-                GeoO2(j) = dummy(v + 3)
+                GeoAge(j) = LibraryRow(1)
+                GeoCO2(j) = LibraryRow(v)
+                GeoCO_025(j) = LibraryRow(v + 1)
+                GeoCO_0975(j) = LibraryRow(v + 2)
+                GeoO2(j) = LibraryRow(v + 3)
                 Geo_Errminus(j) = GeoCO2(j) - GeoCO_025(j)
                 Geo_Errpluss(j) = GeoCO_0975(j) - GeoCO2(j)
                 GeoO_025(j) = 0
@@ -206,11 +206,11 @@ Partial Public Class GeoCarbModels
                 Geo_O_Errpluss(j) = 0
             ElseIf SCION Then
                 v = 20
-                GeoAge(j) = dummy(1)
-                GeoCO2(j) = dummy(v)
+                GeoAge(j) = LibraryRow(1)
+                GeoCO2(j) = LibraryRow(v)
                 GeoCO_025(j) = 0
                 GeoCO_0975(j) = 0
-                GeoO2(j) = dummy(v + 1)
+                GeoO2(j) = LibraryRow(v + 1)
                 Geo_Errminus(j) = 0
                 Geo_Errpluss(j) = 0
                 GeoO_025(j) = 0
@@ -218,12 +218,12 @@ Partial Public Class GeoCarbModels
                 Debug.Print("Scion=" & GeoCO2(j))
             Else
                 ' If more than one of these flags is set, the later assignment wins. If none is
-                ' set, v stays 0 and dummy(0) is never filled, so every row is dropped below.
+                ' set, v stays 0 and LibraryRow(0) is never filled, so every row is dropped below.
                 If LENTON_COPSE Then v = 18
                 If LENTON_HYBRID Then v = 19
                 If GEOCLIM Then v = 22
-                GeoAge(j) = dummy(1)
-                GeoCO2(j) = dummy(v)
+                GeoAge(j) = LibraryRow(1)
+                GeoCO2(j) = LibraryRow(v)
                 GeoO_025(j) = 0
                 GeoO_0975(j) = 0
                 Geo_Errminus(j) = 0

@@ -91,13 +91,10 @@ Partial Public Class GeoCarbModels
     End Sub
 
 
-    Private Sub Prepare_Raw_Proxis(ByVal DataSet As String)
-        Dim OpenProxyFile, line As String
-        Dim i, aa, xa As Integer
-        Dim Age(2000), CO2(2000), co2_error(2000) As Double
-        Dim ArrayToProcess() As String
+    Private Sub Prepare_Raw_Proxis(ByVal OpenProxyFile As String)
+        Dim line As String
+        Dim i, aa As Integer
         aa = FreeFile()
-        OpenProxyFile = DataSet
 
         FileOpen(aa, OpenProxyFile, OpenMode.Input)
         ' The first line is read and discarded as a header.
@@ -183,7 +180,7 @@ Partial Public Class GeoCarbModels
     Private Sub Proxy_Foster(ByVal OpenProxyFile As String)
         Dim i, a As Integer
         Dim line As String
-        Dim err_itt1, err_itt2 As Double
+        Dim LowLimit, HighLimit As Double
         Try
 
             a = FreeFile()
@@ -197,16 +194,16 @@ Partial Public Class GeoCarbModels
                 Input(a, line)
                 PCO2(i) = Val(line)
                 Input(a, line)
-                err_itt1 = Val(line)
+                LowLimit = Val(line)
                 Input(a, line)
-                err_itt2 = Val(line)
-                LOESS_Low(i) = err_itt1
-                LOESS_High(i) = err_itt2
+                HighLimit = Val(line)
+                LOESS_Low(i) = LowLimit
+                LOESS_High(i) = HighLimit
                 ' Columns three and four are lower and upper limits, and both become distances
                 ' from the mean. Mean 400 with limits 300 and 550 gives 100 below and 150 above,
                 ' while LOESS_Low and LOESS_High keep the raw limits.
-                Geo_Errminus(i) = PCO2(i) - err_itt1
-                Geo_Errpluss(i) = err_itt2 - PCO2(i)
+                Geo_Errminus(i) = PCO2(i) - LowLimit
+                Geo_Errpluss(i) = HighLimit - PCO2(i)
                 Geo_Age_Error(i) = 5.0
                 i = i + 1
             Loop
@@ -282,7 +279,7 @@ Partial Public Class GeoCarbModels
         DoModelLibrary(10)
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InoutArraysToolStripMenuItem.Click
+    Private Sub InoutArraysToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InoutArraysToolStripMenuItem.Click
         Dim newFrm As GeoCarbIn = New GeoCarbIn()
         newFrm.ShowDialog()
     End Sub

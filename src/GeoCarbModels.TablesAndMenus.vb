@@ -764,7 +764,7 @@ Partial Public Class GeoCarbModels
 
     End Sub
 
-    Private Sub GroupBox7_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox4.Enter, GroupBox6.Enter
+    Private Sub GroupBox4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox4.Enter, GroupBox6.Enter
 
     End Sub
 

@@ -250,13 +250,13 @@ Partial Public Class GeoCarbModels
         Dim GeoIn30 As Double
         Dim temp_PerError As Double
         Dim fromfile, tofile, deletefile As String
-        Dim copyopne As String = "closed"
+        Dim fileState As String = "closed"
 
         temp_PerError = PercentageError
         TextBox1.Text = ""
-        CheckOpenFile(copyopne)
+        CheckOpenFile(fileState)
 
-        If copyopne = "open" Then
+        If fileState = "open" Then
             Exit Sub
         End If
 
@@ -582,15 +582,15 @@ Partial Public Class GeoCarbModels
     End Sub
 
     ''' <summary>
-    ''' Sets copyopne to "open" when a working file is held open by another program, so the run stops.
+    ''' Sets fileState to "open" when a working file is held open by another program, so the run stops.
     ''' </summary>
-    Private Sub CheckOpenFile(ByRef copyopne As String)
+    Private Sub CheckOpenFile(ByRef fileState As String)
         For Each WorkFile As String In {"\GEOCARB_input_arrays.csv", "\GEOCARB_input_summaries.csv", "\GEOCARB_output.csv"}
             If File.Exists(gm_pat & WorkFile) Then
                 Try
                     File.Open(gm_pat & WorkFile, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
                 Catch ex As IOException
-                    copyopne = "open"
+                    fileState = "open"
                     TextBox1.Text = "ERROR OPENING: " & gm_pat & WorkFile & "  (Open in Excel?)"
                 End Try
             End If

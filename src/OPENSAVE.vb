@@ -257,7 +257,7 @@ Module OPENSAVE
         ' Holds up to 80 data rows. A longer table raises an index error and lands in the Catch.
         Dim GeoInLine_Old(80) As String
         Dim GeoInLine_New(80) As String
-        Dim BBB As Double
+        Dim OldValue As Double
         Dim PlusMinus_Error As Double
 
         Dim M As Integer
@@ -293,47 +293,47 @@ Module OPENSAVE
                 ' Perc_Error/100 × PlussMinus). For example, 2.5 with 4 and -1 gives 2.5 - 0.1 =
                 ' 2.4.
                 If CLSENSE = True And M = 22 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
 
                 If ACT = True And M = 13 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
 
                 If VNV = True And M = 15 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
 
 
                 If NV = True And M = 16 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
               
 
                 If LIFE = True And M = 18 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
 
 
                 If GYM = True And M = 19 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
                 If FERT = True And M = 20 Then
-                    BBB = Val(GeoInLine(5))
-                    PlusMinus_Error = BBB * Perc_Error / 100 * PlussMinus
-                    GeoInLine(5) = (BBB + PlusMinus_Error).ToString
+                    OldValue = Val(GeoInLine(5))
+                    PlusMinus_Error = OldValue * Perc_Error / 100 * PlussMinus
+                    GeoInLine(5) = (OldValue + PlusMinus_Error).ToString
                 End If
                 GeoInLine_New(M) = GeoInLine(1) & "," & GeoInLine(2) & "," & GeoInLine(3) & "," & GeoInLine(4) & "," & GeoInLine(5) & "," & GeoInLine(6) & "," & FileL
                 M = M + 1
