@@ -336,7 +336,6 @@ Public Class GeoCarbIn
         dtable.Columns.Add("fC", GetType(System.Double))
         dtable.Columns.Add("efC", GetType(System.Double))
 
-        Dim RowNumber As Integer
 
         With dtable
             ' Any error while filling ends the loop with no message. Rows added before the error
@@ -386,8 +385,6 @@ Public Class GeoCarbIn
             Catch
             End Try
         End With
-
-        RowNumber = 10
 
         DataGridView1.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
@@ -452,7 +449,6 @@ Public Class GeoCarbIn
         Dim dtable As DataTable
         dtable = New DataTable
 
-        Dim RowNumber As Integer
 
         With dtable
             Try
@@ -494,8 +490,6 @@ Public Class GeoCarbIn
             Catch
             End Try
         End With
-
-        RowNumber = 10
 
         DataGridView1.RowsDefaultCellStyle.BackColor = Color.White
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.LightCyan
@@ -670,8 +664,8 @@ Public Class GeoCarbIn
         ' File.Copy here does not overwrite, so the working files are deleted first, and only when
         ' the library holds both files; otherwise the working files stay and nothing is reloaded.
         If File.Exists(arrayLibrary) = True And File.Exists(parameterLibrary) = True Then
-            System.IO.File.Delete(gm_pat & "\GEOCARB_input_arrays.csv")
-            System.IO.File.Delete(gm_pat & "\GEOCARB_input_summaries.csv")
+            System.IO.File.Delete(arrayInput)
+            System.IO.File.Delete(parameterInput)
             System.IO.File.Copy(arrayLibrary, arrayInput)
             System.IO.File.Copy(parameterLibrary, parameterInput)
             ' Reloads from the newly copied files so GeoIN and the grid match them.
@@ -778,10 +772,8 @@ Public Class GeoCarbIn
 
     Private Sub ADD2DegreesToGEOGToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim I As Integer
-        Dim GEOGZ As Double
         For I = 1 To GeoIN_Lines - 1
-            GEOGZ = GeoIN(28, I)
-            GeoIN(28, I) = GEOGZ + 2
+            GeoIN(28, I) = GeoIN(28, I) + 2
         Next
         Call Load_geoInput()
     End Sub
@@ -1203,22 +1195,16 @@ Public Class GeoCarbIn
     Private Sub SaveScreenAsBITMAPToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveScreenAsBITMAPToolStripMenuItem.Click
 
         Dim savefile As New SaveFileDialog
-        Dim path As String
-        Dim name As String = "Screenshot"
         Dim screenshot As New Bitmap(Me.Width, Me.Height)
 
         savefile.Title = "Save entire screen to BMP file"
         savefile.Filter = "Supported Formats|*.bmp|Image files (*.bmp)|*.bmp"
         savefile.CheckFileExists = False
-        savefile.FileName = name
+        savefile.FileName = "Screenshot"
 
         If savefile.ShowDialog() = DialogResult.OK Then
-            path = savefile.FileName
             Me.DrawToBitmap(screenshot, New Rectangle(0, 0, Me.Width, Me.Height))
-            screenshot.Save(path, System.Drawing.Imaging.ImageFormat.Bmp)
-        Else
-            path = ""
-
+            screenshot.Save(savefile.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
         screenshot.Dispose()
         savefile.Dispose()

@@ -7,13 +7,12 @@ Partial Public Class GeoCarbModels
     Inherits System.Windows.Forms.Form
 
     Private Sub Run_same_model()
-        Dim returnValue As Long
         ' The batch script runs from gm_pat, so relative paths inside it resolve there.
         ChDir(gm_pat)
         Cursor.Current = Cursors.WaitCursor
         ' Wait is True, so this blocks until the script exits and the output file is read only
         ' after the run has finished.
-        returnValue = Shell(gm_pat & "\RShell_GEOCARB.bat", AppWinStyle.MinimizedFocus, True)
+        Shell(gm_pat & "\RShell_GEOCARB.bat", AppWinStyle.MinimizedFocus, True)
         Cursor.Current = Cursors.Arrow
 
         Call falsify()
@@ -23,7 +22,7 @@ Partial Public Class GeoCarbModels
         Dim GEOCARB_OUT_FileNum As Integer
         Dim SourceInLine As String
         Dim GEOCARB_filename As String = "GEOCARB_output.csv"
-        Dim i, length As Integer
+        Dim i As Integer
         Dim rtext As String
 
         Try
@@ -32,7 +31,6 @@ Partial Public Class GeoCarbModels
             FileOpen(GEOCARB_OUT_FileNum, GEOCARB_OUT_File, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
 
             SourceInLine = LineInput(GEOCARB_OUT_FileNum) 'Read the first header line
-            length = Len(SourceInLine)
             ' A header longer than 65 characters marks the R output, which carries 2.5% and 97.5%
             ' bounds for CO2 and O2 (nine fields per row). A shorter one marks the five-field
             ' output with no bounds.
@@ -69,10 +67,6 @@ Partial Public Class GeoCarbModels
                     Geo_Errpluss(i) = 0.0
                     Geo_O_Errminus(i) = 0.0
                     Geo_O_Errpluss(i) = 0.0
-                    Geo_Errminus(i) = 0.0
-                    Geo_Errpluss(i) = 0
-                    Geo_O_Errminus(i) = 0
-                    Geo_O_Errpluss(i) = 0
                 Else
                     'Reading the R output file
                     Input(GEOCARB_OUT_FileNum, rtext)
@@ -418,7 +412,7 @@ Partial Public Class GeoCarbModels
         Dim SC As New dotnetCHARTING.WinForms.SeriesCollection
         Dim S As New dotnetCHARTING.WinForms.Series
         Dim i As Integer
-        Dim a, b, c, d, dm As Double
+        Dim a, b, c, d As Double
         Chart2.Visible = True
         If RadioOxygen.Checked Then
             'O2 modelling
@@ -463,11 +457,10 @@ Partial Public Class GeoCarbModels
                 ' One sigma times 1.96 gives a 95% band. For example, sigma 2 gives plus or minus
                 ' 3.92.
                 d = SST_OneSigma(i) * 1.96
-                dm = d
                 E.XValue = b * -1.0
                 E.YValue = c
                 E.SubValues.Add(dotnetCHARTING.WinForms.SubValue.FromOffset(d))
-                a = dm * -1.0
+                a = d * -1.0
                 ' This is the same clamp as for CO2: the lower bar never reaches below zero.
                 If c + a < 0.0 Then a = c * -1.0 ' No possible to plot
                 E.SubValues.Add(dotnetCHARTING.WinForms.SubValue.FromOffset(a))
@@ -495,9 +488,7 @@ AA:
             SC(1).DefaultElement.Marker.Type = ElementMarkerType.None
             SC(1).Line.Width = 1
             SC(1).DefaultElement.Color = Color.Red
-            GoTo BB
         End If
-BB:
         Dim AM1 As AxisMarker
         AM1 = New AxisMarker("Hirnantian", New Background(Color.FromArgb(100, Color.LightBlue)), -450, -440)
         Chart2.XAxis.Markers.Clear()

@@ -323,7 +323,7 @@ Partial Public Class GeoCarbModels
 
     Private Sub DoModelLibrary(ByVal valg As Integer)
         Dim Geo(30) As Double
-        Dim i, j, aa, Lastplace, final_pos, xa As Integer
+        Dim i, j, aa, final_pos As Integer
         ' falsify clears every model flag, so only the one set below reaches the If chain. An
         ' unlisted valg sets none and final_pos stays 0. Geo(0) is never filled and stays 0, so
         ' every row is dropped and nothing is plotted.
@@ -431,7 +431,6 @@ Partial Public Class GeoCarbModels
             Else
                 j = j + 1
             End If
-            Lastplace = j - 1 'The number of lines
         Next
         GEOCARB_OUT_Lines = j - 1
         Model_draw()
@@ -445,7 +444,7 @@ Partial Public Class GeoCarbModels
     ''' </summary>
     Private Sub DoExelFile(ByVal valg As Integer, ByRef WithCO2Errors As Boolean, ByRef WithO2Errors As Boolean, ByRef O2Data As Boolean)
         Dim Geo(30) As Double
-        Dim i, j, aa, Lastplace, final_pos, xa As Integer
+        Dim i, j, aa, final_pos As Integer
         falsify()
         Select Case valg
             Case 1 'Mills
@@ -549,7 +548,6 @@ Partial Public Class GeoCarbModels
             Else
                 j = j + 1
             End If
-            Lastplace = j - 1 'The number of lines
         Next
         GEOCARB_OUT_Lines = j - 1
     End Sub

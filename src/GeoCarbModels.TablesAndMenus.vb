@@ -16,7 +16,6 @@ Partial Public Class GeoCarbModels
     Private Sub load_climate_thresholds()
         'LOADS GLACIAL THRESHOLD ARRAY
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -59,7 +58,6 @@ Partial Public Class GeoCarbModels
     Private Sub load_fSR_choices()
         'LOADS LIBRARY ARRAY OF PLATE TECTONIC DEGASSING
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -97,7 +95,6 @@ Partial Public Class GeoCarbModels
     Private Sub load_NEOCARBSULF_choices()
         'LOADS LIBRARY PARAMETER ARRAY FROM DMM
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -137,7 +134,6 @@ Partial Public Class GeoCarbModels
     Private Sub load_weathering_choice()
         'LOADS CHOICE OF WEATHERING ARRAY FROM 'Library_Weathering_Arrays_New.csv'
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -187,7 +183,6 @@ Partial Public Class GeoCarbModels
     Private Sub load_GEOG_choices()
         'LOADS CHOICE OF CO2 GEOGRAPHIC CHOICE
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -221,7 +216,6 @@ Partial Public Class GeoCarbModels
     Private Sub Load_SST()
         'LOADS CONTINENTA TEMPERATURES OR ALTERNAIVE GAT LIBRARY
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -261,7 +255,6 @@ Partial Public Class GeoCarbModels
         'LOADS EXPERIMENTAL LIBRARY OF MEAN VALUES,  DOES NOT HAVE UNCERTANITIES SO CAN'T GIVE TO DMM, MIGHT BE GOOD VALUES FOR SENSITIVITY ANAL
         'We can use these values in case they are the ones adopted by the user
         Dim s As String
-        Dim vNum As Double
         Dim i As Integer
         Dim i_file As Integer
         Try
@@ -348,7 +341,7 @@ Partial Public Class GeoCarbModels
         'THIS SUBROUTINE ALLOWS THE USER TO REDUCE ARRAY ERRORS FOR SENSITIVITY ANALYSIS
         'IT RECOPIES THE MAIN ARRAY AND REDUCES UNCERTANITIES BY GIVEN SOME REDUCTION PCT
 
-        Dim i, j, k As Integer
+        Dim i, k As Integer
         'ADD A SPECIFIC REDUCTION PERCENTAGE FOR EACH ARRAY OF PARAMETERS ARRAY
         OPENSAVE.PRed(5) = 82 'SST NOW TAKEN FROM THERMOCLINE AND/OR GAT
         OPENSAVE.PRed(7) = 80 'Pmax comes from Faq
@@ -472,23 +465,18 @@ Partial Public Class GeoCarbModels
     Private Sub SaveToBitmapToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToBitmapToolStripMenuItem.Click
         ' Creates a SaveFileDialog to request a path and file name to save to.
         Dim saveFile1 As New SaveFileDialog()
-        Dim FileNameQualified As String
-        Dim ImageFileName As String = "Screenshot"
 
         ' Creates a Bitmap and draws the form to the Bitmap.
         Dim bmpFormImage As New Bitmap(Me.Width, Me.Height)
         saveFile1.Title = "Save entire screen to BMP file"
         saveFile1.Filter = "Supported Formats|*.bmp|Image files (*.bmp)|*.bmp"
         saveFile1.CheckFileExists = False
-        saveFile1.FileName = ImageFileName
+        saveFile1.FileName = "Screenshot"
 
         ' If the file name is not an empty string open it for saving.
         If saveFile1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            FileNameQualified = saveFile1.FileName
             Me.DrawToBitmap(bmpFormImage, New Rectangle(0, 0, Me.Width, Me.Height))
-            bmpFormImage.Save(FileNameQualified, System.Drawing.Imaging.ImageFormat.Bmp)
-        Else
-            FileNameQualified = ""
+            bmpFormImage.Save(saveFile1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
         End If
         bmpFormImage.Dispose()
 
@@ -582,7 +570,6 @@ Partial Public Class GeoCarbModels
         Dim Copy_label As String
         Model_Path = gm_pat & "\Library\Royer2014\"                         'Source
         Copy_label = "Original Royer et al. (2014) saved as "
-        Delete_Copy(Model_Path, Copy_label)
 
         'Which forcing library is invoked
         Errors.Checked = False

@@ -14,15 +14,11 @@ Partial Public Class GeoCarbModels
         ' When run from this one build folder, data are read from a fixed folder instead of the
         ' program folder.
         If gm_pat = "C:\VS2022_Programs\GEOCARB_NET_FreeBe\bin" Then gm_pat = "c:\Geocarb_Net"
-        Dim sp As Object
         ' CStr formats with the current culture, so the second character of 0.5 is the system
         ' decimal separator. Val elsewhere only accepts a dot, so a comma setting would misread
         ' numbers.
-        sp = Mid(CStr(0.5), 2, 1)
-        If sp <> "." Then
-            Dim msg As Object
-            msg = "The decimal point should the dot '.', but for some countries it is set to ','.  Some functions in this program may not work properly with your system setting.  You should change the REGIONAL SETTING in the CONTROL PANEL"
-            MsgBox(msg, MsgBoxStyle.Critical, "Warning")
+        If Mid(CStr(0.5), 2, 1) <> "." Then
+            MsgBox("The decimal point should the dot '.', but for some countries it is set to ','.  Some functions in this program may not work properly with your system setting.  You should change the REGIONAL SETTING in the CONTROL PANEL", MsgBoxStyle.Critical, "Warning")
         End If
         Chart1.Application = "YOUR_DOTNETCHARTING_LICENSE_KEY"
         Chart1.Width = CInt(Me.Width * 0.95)
@@ -228,15 +224,11 @@ Partial Public Class GeoCarbModels
         geoarrayfile = gm_pat + "\GEOCARB_input_arrays.csv"
         Dim geosummaryfile As String
         geosummaryfile = gm_pat + "\GEOCARB_input_summaries.csv"
-        Dim standardArray As String
-        standardArray = gm_pat + "\GEOCARB_input_arrays.csv"
-        Dim standardsummary As String
-        standardsummary = gm_pat + "\GEOCARB_input_summaries.csv"
         ' copy model input file into my geocarb
         ' The working inputs are removed only when liblocation holds both files to replace them.
         If File.Exists(copyarrayfile) And File.Exists(copysummaryFile) Then
-            File.Delete(standardArray)
-            File.Delete(standardsummary)
+            File.Delete(geoarrayfile)
+            File.Delete(geosummaryfile)
             File.Copy(copyarrayfile, geoarrayfile)
             File.Copy(copysummaryFile, geosummaryfile)
         End If
@@ -614,7 +606,6 @@ Partial Public Class GeoCarbModels
     Private Sub Run_model()
 
         Dim FileN, FileNR, I As Integer
-        Dim WindowState As Long
         Dim Climate As Integer
 
         ' The working folder is set before the batch starts, so relative paths used during the run
@@ -672,7 +663,7 @@ Partial Public Class GeoCarbModels
 
         ' Wait is True, so the form blocks until the batch exits, and open_model then reads the
         ' output of this run.
-        WindowState = Shell(gm_pat + "\RShell_GEOCARB.bat", AppWinStyle.MinimizedFocus, True)
+        Shell(gm_pat + "\RShell_GEOCARB.bat", AppWinStyle.MinimizedFocus, True)
 
         Cursor.Current = Cursors.Arrow
         falsify()

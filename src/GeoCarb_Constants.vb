@@ -176,11 +176,10 @@ Public Class GeoCarb_Constants
         Try
             Dim SourceFile As String = gm_pat + "\Library\M12\GEOCARB_input_summaries.csv"
             Dim DestFile As String = gm_pat + "\GEOCARB_input_summaries.csv"
-            Dim ResetFile As String = gm_pat + "\GEOCARB_input_summaries.csv"
             ' File.Copy without overwrite fails if the destination exists, so the working file is
             ' deleted first, and only when the library copy is there to replace it.
-            If System.IO.File.Exists(ResetFile) = True And System.IO.File.Exists(SourceFile) = True Then
-                System.IO.File.Delete(ResetFile)
+            If System.IO.File.Exists(DestFile) = True And System.IO.File.Exists(SourceFile) = True Then
+                System.IO.File.Delete(DestFile)
             End If
             If System.IO.File.Exists(SourceFile) = True Then
                 System.IO.File.Copy(SourceFile, DestFile)
@@ -215,11 +214,11 @@ Public Class GeoCarb_Constants
         Dim prc_up As Double = 1.1
         ' Val stops at the first character it cannot parse, so text like "abc" becomes 0 and stays
         ' 0 after scaling.
-        TextBox1.Text = Trim(CStr(Val(TextBox1.Text) * prc_up)).ToString : TextBox4.Text = Trim(CStr(Val(TextBox4.Text) * prc_up)).ToString
-        TextBox8.Text = Trim(CStr(Val(TextBox8.Text) * prc_up)).ToString : TextBox6.Text = Trim(CStr(Val(TextBox6.Text) * prc_up)).ToString
-        TextBox10.Text = Trim(CStr(Val(TextBox10.Text) * prc_up)).ToString
-        TextBox12.Text = Trim(CStr(Val(TextBox12.Text) * prc_up)).ToString
-        TextBox14.Text = Trim(CStr(Val(TextBox14.Text) * prc_up)).ToString : TextBox16.Text = Trim(CStr(Val(TextBox16.Text) * prc_up)).ToString
+        TextBox1.Text = Trim(CStr(Val(TextBox1.Text) * prc_up)) : TextBox4.Text = Trim(CStr(Val(TextBox4.Text) * prc_up))
+        TextBox8.Text = Trim(CStr(Val(TextBox8.Text) * prc_up)) : TextBox6.Text = Trim(CStr(Val(TextBox6.Text) * prc_up))
+        TextBox10.Text = Trim(CStr(Val(TextBox10.Text) * prc_up))
+        TextBox12.Text = Trim(CStr(Val(TextBox12.Text) * prc_up))
+        TextBox14.Text = Trim(CStr(Val(TextBox14.Text) * prc_up)) : TextBox16.Text = Trim(CStr(Val(TextBox16.Text) * prc_up))
     End Sub
 
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click

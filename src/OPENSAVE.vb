@@ -255,7 +255,6 @@ Module OPENSAVE
         Dim FileL2Name As String
         Dim GeoInLine(7) As String
         ' Holds up to 80 data rows. A longer table raises an index error and lands in the Catch.
-        Dim GeoInLine_Old(80) As String
         Dim GeoInLine_New(80) As String
         Dim OldValue As Double
         Dim PlusMinus_Error As Double
@@ -285,7 +284,6 @@ Module OPENSAVE
                     FileL = Trim(FileL)
                     FileL = Trim(Right(FileL, Len(FileL) - M1))
                 Next
-                GeoInLine_Old(M) = FileL
 
 
                 ' Only data rows 13, 15, 16, 18, 19, 20 and 22 are varied, counted from 1 after
@@ -500,7 +498,6 @@ Module OPENSAVE
     Sub Save_EDited_Summaries()
         Dim FileNum As Integer
         Dim M As Integer
-        Dim FileName As String
 
         ' Rebuilds rows 13-23 from GeoCON, the same rows open_seleceted_constants_to_edit split
         ' apart. That routine must run first so GeoCON, the other rows, GEOCARB_Constant_File and
@@ -525,8 +522,7 @@ Module OPENSAVE
         Try
 
             FileNum = FreeFile()
-            FileName = GEOCARB_Constant_File
-            FileOpen(FileNum, FileName, OpenMode.Output)
+            FileOpen(FileNum, GEOCARB_Constant_File, OpenMode.Output)
             PrintLine(FileNum, Geo_Constant_Header)
             For M = 1 To GeoIN_Constant_Lines
                 PrintLine(FileNum, GeoCON_by_Lines(M))
@@ -548,7 +544,6 @@ Module OPENSAVE
         Dim FileP As Integer
         Dim M As Integer
         Dim GeoInLine(7) As String
-        Dim GeoInLine_Old(80) As String
         Dim GeoInLine_New(80) As String
         Dim exp_Tuned(70) As String
 
@@ -627,7 +622,6 @@ Module OPENSAVE
                     FileL = Trim(FileL)
                     FileL = Trim(Right(FileL, Len(FileL) - FileP))
                 Next
-                GeoInLine_Old(M) = FileL
                 Debug.Print(GeoInLine(6) & "     " & FileL)
                 ' Only field 6 is replaced; the other fields are kept as read.
                 GeoInLine_New(M) = GeoInLine(1) & "," & GeoInLine(2) & "," & GeoInLine(3) & "," & GeoInLine(4) & "," & GeoInLine(5) & "," & exp_Tuned(M) & "," & FileL
@@ -752,15 +746,13 @@ Module OPENSAVE
     Sub Save_Summaries()
 
         Dim FileNum As Integer
-        Dim FileName As String
         Dim M As Integer
 
         Try
 
 
             FileNum = FreeFile()
-            FileName = GEOCARB_Constant_File
-            FileOpen(FileNum, FileName, OpenMode.Output)
+            FileOpen(FileNum, GEOCARB_Constant_File, OpenMode.Output)
             PrintLine(FileNum, Geo_Constant_Header)
             For M = 1 To GeoIN_Constant_Lines
                 PrintLine(FileNum, Geo_Constant_LineByLine(M))
