@@ -552,7 +552,7 @@ Public Class GeoCarbIn
         End Select
 
         ' Marker bounds are in negated Ma: 260 to 330 Ma, 444 to 446 Ma and 0 to 30 Ma.
-        Dim m_RegionLPIA As New AxisMarker("LPIA", New Background(Color.FromArgb(100, Color.LightBlue)), -260, -330)
+        Dim m_RegionLPIA As New AxisMarker("LPIA", New Background(Color.FromArgb(100, Color.LightBlue)), -LPIA_End, -LPIA_Start)
         Chart1.XAxis.Markers.Clear()
         Chart1.XAxis.Markers.Add(m_RegionLPIA)
         Dim m_RegionHirnantian As New AxisMarker("Hirnantian", New Background(Color.FromArgb(100, Color.LightBlue)), -446, -444)

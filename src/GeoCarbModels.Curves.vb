@@ -367,7 +367,7 @@ Partial Public Class GeoCarbModels
         Chart1.XAxis.Markers.Add(AM2)
 
         Dim AM3 As AxisMarker
-        AM3 = New AxisMarker("", New Background(Color.FromArgb(100, Color.LightBlue)), -260, -330)
+        AM3 = New AxisMarker("", New Background(Color.FromArgb(100, Color.LightBlue)), -LPIA_End, -LPIA_Start)
         Chart1.XAxis.Markers.Add(AM3)
 
         Dim AM4 As AxisMarker
@@ -499,7 +499,7 @@ AA:
         Chart2.XAxis.Markers.Add(AM2)
 
         Dim AM3 As AxisMarker
-        AM3 = New AxisMarker("LPIA", New Background(Color.FromArgb(100, Color.LightBlue)), -260, -330)
+        AM3 = New AxisMarker("LPIA", New Background(Color.FromArgb(100, Color.LightBlue)), -LPIA_End, -LPIA_Start)
         Chart2.XAxis.Markers.Add(AM3)
 
         Dim AM4 As AxisMarker
